@@ -133,7 +133,8 @@ Public Class Form1
         Next
 
         If Hidden = True Then
-            Me.Hide()
+            ' The main form is shown after Load, so the hide waits until Load is over.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
         Else
             Me.Show()
         End If
@@ -315,7 +316,7 @@ Public Class Form1
 
             Me.Invoke(LoadingCB, New Object() {False})
 
-            Dim temp As String = "Client Ready [ Games: " & UBound(Gamelist) & " - Products: " & UBound(Productlist) + 1 & " - Servers: " & UBound(Serverlist) + 1 & " - Factions: " & UBound(Factionlist) + 1 & " factions ]"
+            Dim temp As String = "Client Ready [ Games: " & UBound(Gamelist) + 1 & " - Products: " & UBound(Productlist) + 1 & " - Servers: " & UBound(Serverlist) + 1 & " - Factions: " & UBound(Factionlist) + 1 & " factions ]"
             StatusCB = New SetStatusCB(AddressOf SetStatus)
             Me.Invoke(StatusCB, New Object() {temp})
         Catch ex As System.Exception
@@ -348,8 +349,9 @@ Public Class Form1
         LoadingGroup.Left = (LoadingBox.Width / 2) - (LoadingGroup.Width / 2)
         LoadingGroup.Top = (LoadingBox.Height / 2) - (LoadingGroup.Height / 2) - 25
 
-        ' Minimizing hides the form to the tray; Showform brings it back.
-        If WindowState = FormWindowState.Minimized Then
+        ' Minimizing hides the form to the tray; Showform brings it back. Not while Showform's
+        ' fade-in runs: Mono raises Resize, still minimized, while Showform restores the window.
+        If WindowState = FormWindowState.Minimized And Not Timer2.Enabled Then
             Me.Hide()
         End If
 
