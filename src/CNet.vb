@@ -22,14 +22,13 @@ Public Class CNet
                 sResult &= strHtml
                 strHtml = s.ReadLine
             End While
+            s.Close()
+            wRepon.Close()
 
             OpenURL = sResult
         Catch
-            ' Any failure shows the error, then End stops the whole program, so callers never get
-            ' a return value.
-            MsgBox(Err.Description)
-            End
-            Return Err.Description
+            ' Any failure goes to the caller, which reports it.
+            Throw
         End Try
     End Function
 End Class
@@ -53,12 +52,14 @@ Public Class CNet2
                 sResult &= strHtml
                 strHtml = s.ReadLine
             End While
+            s.Close()
+            wRepon.Close()
 
             OpenURL = sResult
         Catch
-            ' Unlike CNet, a failure returns the error text in place of the page, and the program
-            ' keeps running.
-            Return Err.Description
+            ' Unlike CNet, a failure returns Nothing in place of the page, and the program keeps
+            ' running.
+            Return Nothing
         End Try
     End Function
 End Class

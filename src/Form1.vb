@@ -44,6 +44,7 @@ Public Class Form1
         ' An empty default value silences the click the embedded browser plays on each navigation.
         ' The change is stored per user under HKCU and lasts until EnableSound runs.
         regKey.SetValue(Nothing, "", RegistryValueKind.ExpandString)
+        regKey.Close()
 
     End Sub
     ' Enables navigation sounds by editing the registry
@@ -66,6 +67,7 @@ Public Class Form1
         ' This writes the stock sound path, not any value the user had before. ExpandString lets
         ' %SystemRoot% expand when the sound plays.
         regKey.SetValue(Nothing, strLocation, RegistryValueKind.ExpandString)
+        regKey.Close()
 
     End Sub
 
@@ -216,6 +218,8 @@ Public Class Form1
         ComboBox2.Items.Clear()
     End Sub
     Private Sub UpdateList3()
+        ' Clearing ListBox1 leaves no product selected; UpdateList2 clears the other lists then.
+        If ListBox1.SelectedIndex = -1 Then Exit Sub
         Dim Costcount As Integer = 0
         Dim Selectedproduct = Split(ProductID(ListBox1.SelectedIndex), "-")
         Dim selectedgame As Integer = Selectedproduct(0)
@@ -264,7 +268,7 @@ Public Class Form1
             For Count = 0 To UBound(ProductAmounts)
                 ComboBox2.Items.Add(ProductAmounts(Count))
             Next
-            ComboBox2.SelectedIndex = 8
+            ComboBox2.SelectedIndex = Math.Min(8, ComboBox2.Items.Count - 1)
         End If
 
     End Sub
@@ -415,6 +419,7 @@ Public Class Form1
         Dim theBrush As Brush
         theBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, System.Drawing.Color.Azure, Color.LightSkyBlue, System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
         e.Graphics.FillRectangle(theBrush, rect)
+        theBrush.Dispose()
     End Sub
     Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status1.Click
 
@@ -486,7 +491,7 @@ Public Class Form1
     End Sub
 
     Private Sub Web1_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles Web1.Navigating
-        If (InStr(e.Url.ToString, HomePage) = 0) And (InStr(e.Url.ToString, SearchPage) = 0) And (e.Url.ToString <> "about:blank") And (InStr(e.Url.ToString, "http://") <> 0) Then
+        If (InStr(e.Url.ToString, HomePage) = 0) And (InStr(e.Url.ToString, SearchPage) = 0) And (e.Url.ToString <> "about:blank") And (InStr(e.Url.ToString, "http://") <> 0 Or InStr(e.Url.ToString, "https://") <> 0) Then
             ' Cancelled links open in the default browser instead.
             e.Cancel = True
             If e.Url.Scheme = Uri.UriSchemeHttp OrElse e.Url.Scheme = Uri.UriSchemeHttps Then
@@ -550,11 +555,13 @@ Public Class Form1
         Dim theBrush As Brush
         theBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, System.Drawing.Color.Azure, Color.LightSkyBlue, System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
         e.Graphics.FillRectangle(theBrush, rect)
+        theBrush.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
 
-        End
+        ' Closing the main form disposes it, so Form1_Disposed restores the sound, and ends the program.
+        Me.Close()
 
     End Sub
 
@@ -575,6 +582,7 @@ Public Class Form1
         Dim theBrush As Brush
         theBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, System.Drawing.Color.Orange, Color.LightYellow, System.Drawing.Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(theBrush, rect)
+        theBrush.Dispose()
     End Sub
 
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
@@ -582,6 +590,7 @@ Public Class Form1
         Dim theBrush As Brush
         theBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.FromArgb(41, 57, 85), Color.FromArgb(49, 67, 97), System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
         e.Graphics.FillRectangle(theBrush, rect)
+        theBrush.Dispose()
     End Sub
 
     Private Sub PictureBox1_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.ParentChanged 
@@ -598,5 +607,6 @@ Public Class Form1
         Dim theBrush As Brush
         theBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.White, Color.FromArgb(220, 220, 220), System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
         e.Graphics.FillRectangle(theBrush, rect)
+        theBrush.Dispose()
     End Sub
 End Class

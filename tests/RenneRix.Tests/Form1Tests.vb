@@ -13,12 +13,6 @@ Public Class Form1Tests
     Private Const Title As String = "RenneRix Virtual Currency Price Checker"
     Private Const SoundKey As String = "AppEvents\Schemes\Apps\Explorer\Navigating\.Current"
 
-    Shared Sub New()
-        ' Each Form1 leaves its status check response open, and Mono allows two open connections a host,
-        ' so more than two forms in one process would wait for the feed.
-        Net.ServicePointManager.DefaultConnectionLimit = 100
-    End Sub
-
     ' Pumps messages until the condition holds, for 20 seconds at most.
     Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim deadline = Now.AddSeconds(20)
@@ -105,6 +99,11 @@ Public Class Form1Tests
             Assert.Empty(form.ListBox2.Items)
             Assert.Empty(form.ListBox3.Items)
             Assert.Empty(form.ComboBox2.Items)
+
+            ' Fewer than nine amounts: the last is chosen.
+            form.ComboBox1.SelectedIndex = 2
+            form.ListBox1.SelectedIndex = 0
+            Assert.Equal("100 pearls", form.ComboBox2.Text)
         End Using
     End Sub
 
@@ -170,9 +169,10 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SoundIsSilencedWhileTheClientRuns()
-        Dim key = Registry.CurrentUser.OpenSubKey(SoundKey, True)
-        Dim value = Function() key.GetValue(Nothing, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames)
-        key.SetValue(Nothing, "before", RegistryValueKind.ExpandString)
+        ' The key is opened afresh each time, as the client closes it; Mono reads an empty value back as Nothing.
+        Dim value = Function() If(Registry.CurrentUser.OpenSubKey(SoundKey).GetValue(Nothing, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames), "")
+        Dim setBefore = Sub() Registry.CurrentUser.OpenSubKey(SoundKey, True).SetValue(Nothing, "before", RegistryValueKind.ExpandString)
+        setBefore()
         ' DisableSound and EnableSound touch the key only on the versions that they name.
         Dim os = Environment.OSVersion.Version
         Dim stock = If(os.Major = 5 AndAlso os.Minor > 0, "%SystemRoot%\Media\Windows XP Start.wav",
@@ -182,5 +182,19 @@ Public Class Form1Tests
         Assert.Equal(If(stock Is Nothing, "before", ""), value())
         form.Close()
         Assert.Equal(If(stock, "before"), value())
+
+        setBefore()
+        form = Loaded()
+        form.ToolStripMenuItem3.PerformClick()
+        Assert.True(form.IsDisposed)
+        Assert.Equal(If(stock, "before"), value())
+    End Sub
+
+    <Fact>
+    Public Sub AFailedRequestReachesItsCaller()
+        ' The stand-in answers 404 for any other address.
+        Dim address = "http://www.pricefeed.example/missing.php"
+        Assert.Empty(Messages(Sub() Assert.ThrowsAny(Of Net.WebException)(Function() RenneRix.CNet.OpenURL(address))))
+        Assert.Null(RenneRix.CNet2.OpenURL(address))
     End Sub
 End Class
