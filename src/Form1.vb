@@ -421,7 +421,7 @@ Public Class Form1
         e.Graphics.FillRectangle(theBrush, rect)
         theBrush.Dispose()
     End Sub
-    Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status1.Click
+    Private Sub Status1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status1.Click
 
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -476,7 +476,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadingBox.Click
+    Private Sub LoadingBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadingBox.Click
 
     End Sub
 
