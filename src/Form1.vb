@@ -84,12 +84,12 @@ Public Class Form1
 
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim processNames As String = System.Diagnostics.Process.GetCurrentProcess.MainModule.ModuleName
-        Dim processName As String = System.IO.Path.GetFileNameWithoutExtension(processNames)
+        Dim moduleName As String = System.Diagnostics.Process.GetCurrentProcess.MainModule.ModuleName
+        Dim processName As String = System.IO.Path.GetFileNameWithoutExtension(moduleName)
 
-        Dim process() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName(processName)
+        Dim processes() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName(processName)
 
-        If process.Length > 1 Then
+        If processes.Length > 1 Then
         End If
 
         NotifyIcon.Icon = Me.Icon
@@ -156,10 +156,10 @@ Public Class Form1
     Private Sub SetStatus(ByVal text As String)
         Status1.Text = text
     End Sub
-    Delegate Sub DisplayLoadingCB(ByVal text As Boolean)
-    Private Sub DisplayLoading(ByVal text As Boolean)
-        LoadingBox.Visible = text
-        LoadingGroup.Visible = text
+    Delegate Sub DisplayLoadingCB(ByVal display As Boolean)
+    Private Sub DisplayLoading(ByVal display As Boolean)
+        LoadingBox.Visible = display
+        LoadingGroup.Visible = display
     End Sub
     Delegate Sub UpdateListCB()
     Private Sub UpdateList()
@@ -279,7 +279,7 @@ Public Class Form1
     ''' handle, as during shutdown.
     ''' </summary>
     Private Sub GetData()
-        Dim game As String, gameinfo
+        Dim feed As String, sections
         Dim LoadingCB As DisplayLoadingCB
         Dim MarqueeCB As SetMarqueeCB
         Dim NavigateCB As NavCB
@@ -296,20 +296,20 @@ Public Class Form1
                 End
             End If
 
-            game = CNet.OpenURL("http://www.pricefeed.example/appfeed.php?data=marquee")
+            feed = CNet.OpenURL("http://www.pricefeed.example/appfeed.php?data=marquee")
 
             ' The feed is one string split on "----" into seven sections: 0 banner text, 1 games,
             ' 2 products, 3 servers, 4 factions, 5 home page, 6 search page. Fewer sections throw
             ' IndexOutOfRangeException, which the Catch below reports.
-            gameinfo = Split(game, "----")
+            sections = Split(feed, "----")
             MarqueeCB = New SetMarqueeCB(AddressOf SetMarquee)
-            Me.Invoke(MarqueeCB, New Object() {gameinfo(0)})
-            Gamelist = Split(gameinfo(1), "|")
-            Productlist = Split(gameinfo(2), "|")
-            Serverlist = Split(gameinfo(3), "|")
-            Factionlist = Split(gameinfo(4), "|")
-            HomePage = gameinfo(5)
-            SearchPage = gameinfo(6)
+            Me.Invoke(MarqueeCB, New Object() {sections(0)})
+            Gamelist = Split(sections(1), "|")
+            Productlist = Split(sections(2), "|")
+            Serverlist = Split(sections(3), "|")
+            Factionlist = Split(sections(4), "|")
+            HomePage = sections(5)
+            SearchPage = sections(6)
             NavigateCB = New NavCB(AddressOf Nav)
             ' HomePage and SearchPage must be set before any navigation, because Web1_Navigating
             ' tests every URL against them.
