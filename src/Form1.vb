@@ -188,13 +188,11 @@ Public Class Form1
         Dim ProductCount As Integer = 0
         Dim selectedgame As Integer = GameID(ComboBox1.SelectedIndex)
         Dim Parts
-        Dim Parts2
         ListBox1.Items.Clear()
         For count = 0 To UBound(Productlist)
             ' Product record layout is "id:game:server group:faction group:name:amounts". The id
             ' may be "product-itemid", and Button1_Click splits it on "-".
             Parts = Split(Productlist(count), ":")
-            Parts2 = Split(Parts(1), "-")
             ' Parts is late-bound, so the text is compared numerically with the game id and a
             ' non-numeric field throws InvalidCastException.
             If Parts(1) = selectedgame Then
@@ -220,11 +218,10 @@ Public Class Form1
     Private Sub UpdateList3()
         ' Clearing ListBox1 leaves no product selected; UpdateList2 clears the other lists then.
         If ListBox1.SelectedIndex = -1 Then Exit Sub
-        Dim Costcount As Integer = 0
+        Dim EntryCount As Integer = 0
         Dim Selectedproduct = Split(ProductID(ListBox1.SelectedIndex), "-")
-        Dim selectedgame As Integer = Selectedproduct(0)
+        Dim productNumber As Integer = Selectedproduct(0)
         Dim Parts
-        Dim Parts2
         ListBox2.Items.Clear()
         ListBox3.Items.Clear()
         ComboBox2.Items.Clear()
@@ -236,30 +233,30 @@ Public Class Form1
                 Parts = Split(Serverlist(count), ":")
                 If Parts(1) = ProductServer(ListBox1.SelectedIndex) Then
                     ListBox2.Items.Add(Parts(2))
-                    ReDim Preserve ServerID(Costcount)
-                    ServerID(Costcount) = Parts(0)
-                    Costcount = Costcount + 1
+                    ReDim Preserve ServerID(EntryCount)
+                    ServerID(EntryCount) = Parts(0)
+                    EntryCount = EntryCount + 1
                 End If
             Next
             ListBox2.SelectedIndex = 0
         End If
 
         ' ServerID and FactionID are each indexed from 0 to match their own list box.
-        Costcount = 0
+        EntryCount = 0
 
         If ProductFaction(ListBox1.SelectedIndex) > 0 Then
             For count = 0 To UBound(Factionlist)
                 Parts = Split(Factionlist(count), ":")
                 If Parts(1) = ProductFaction(ListBox1.SelectedIndex) Then
                     ListBox3.Items.Add(Parts(2))
-                    ReDim Preserve FactionID(Costcount)
-                    FactionID(Costcount) = Parts(0)
-                    Costcount = Costcount + 1
+                    ReDim Preserve FactionID(EntryCount)
+                    FactionID(EntryCount) = Parts(0)
+                    EntryCount = EntryCount + 1
                 End If
             Next
             ListBox3.SelectedIndex = 0
         End If
-        Costcount = 0
+        EntryCount = 0
 
         ' Amounts are comma-separated. Button1_Click sends only the text before the first space,
         ' e.g. "1000 gold" gives amount=1000.
@@ -320,9 +317,8 @@ Public Class Form1
 
             Me.Invoke(LoadingCB, New Object() {False})
 
-            Dim temp As String = "Client Ready [ Games: " & UBound(Gamelist) + 1 & " - Products: " & UBound(Productlist) + 1 & " - Servers: " & UBound(Serverlist) + 1 & " - Factions: " & UBound(Factionlist) + 1 & " factions ]"
             StatusCB = New SetStatusCB(AddressOf SetStatus)
-            Me.Invoke(StatusCB, New Object() {temp})
+            Me.Invoke(StatusCB, New Object() {"Client Ready [ Games: " & UBound(Gamelist) + 1 & " - Products: " & UBound(Productlist) + 1 & " - Servers: " & UBound(Serverlist) + 1 & " - Factions: " & UBound(Factionlist) + 1 & " factions ]"})
         Catch ex As System.Exception
             If ex.GetType.ToString <> "System.InvalidOperationException" Then
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
