@@ -9,11 +9,11 @@ Public Class CNet
             Dim wHttp As HttpWebRequest
             wHttp = HttpWebRequest.Create(sURL)
 
-            Dim wRepon As HttpWebResponse
-            wRepon = wHttp.GetResponse()
+            Dim wResponse As HttpWebResponse
+            wResponse = wHttp.GetResponse()
 
             Dim s As StreamReader
-            s = New StreamReader(wRepon.GetResponseStream())
+            s = New StreamReader(wResponse.GetResponseStream())
 
             strHtml = s.ReadLine
 
@@ -23,7 +23,7 @@ Public Class CNet
                 strHtml = s.ReadLine
             End While
             s.Close()
-            wRepon.Close()
+            wResponse.Close()
 
             OpenURL = sResult
         Catch
@@ -40,11 +40,11 @@ Public Class CNet2
             Dim wHttp As HttpWebRequest
             wHttp = HttpWebRequest.Create(sURL)
 
-            Dim wRepon As HttpWebResponse
-            wRepon = wHttp.GetResponse()
+            Dim wResponse As HttpWebResponse
+            wResponse = wHttp.GetResponse()
 
             Dim s As StreamReader
-            s = New StreamReader(wRepon.GetResponseStream())
+            s = New StreamReader(wResponse.GetResponseStream())
 
             strHtml = s.ReadLine
 
@@ -53,7 +53,7 @@ Public Class CNet2
                 strHtml = s.ReadLine
             End While
             s.Close()
-            wRepon.Close()
+            wResponse.Close()
 
             OpenURL = sResult
         Catch
