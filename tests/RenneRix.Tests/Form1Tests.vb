@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 Imports Xunit
 
 ''' <summary>
-''' The client's jobs, one test each, through Form1 against the price feed stand-in (stubs/with-stubs runs them).
+''' What the client does, one test for each, through Form1 against the price feed stand-in (stubs/with-stubs runs them).
 ''' All in one class, so that xunit runs them one at a time.
 ''' </summary>
 Public Class Form1Tests
